@@ -144,7 +144,7 @@ Public Class frmZip
             ' OpenFileDialog returns full paths, so this keeps the folder of the first file, e.g.
             ' "C:\Data\a.txt" gives "C:\Data". That folder is the root dir for every file in the
             ' list.
-            strFileName = strSource.Substring(0, strSource.LastIndexOf("\"))
+            strFileName = strSource.Substring(0, strSource.LastIndexOf(IO.Path.DirectorySeparatorChar))
             modZIP40.sevZIP_SetRootDir(strFileName)
         End If
         strPass = txtPassword.Text

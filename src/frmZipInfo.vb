@@ -121,7 +121,7 @@ Public Class frmZipInfo
                                 Case "1"
                                     .ToolTipText = "128-Bit AES"
                                 Case "2"
-                                    .ToolTipText = "9192-Bit AES"
+                                    .ToolTipText = "192-Bit AES"
                                 Case "3"
                                     .ToolTipText = "256-Bit AES"
 

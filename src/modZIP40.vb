@@ -71,7 +71,7 @@ Module modZIP40
 
   '########## Kommentar-Code ###############
   Declare Function sevZip_GetComment Lib "sevZip40.dll" _
-        Alias "GetComment" (ByVal sZipFile As String, ByRef sComment As String) As Integer
+        Alias "GetComment" (ByVal sZipFile As String, <MarshalAs(UnmanagedType.LPStr)> ByRef sComment As String) As Integer
 
   ''' <summary>
   ''' The comment is only passed in, while GetComment takes its string ByRef so the DLL can hand
@@ -89,7 +89,7 @@ Module modZIP40
   ''' nIndex picks the entry, and its text comes back through the ByRef buffer.
   ''' </summary>
   Declare Function sevZip_ReadZip Lib "sevZip40.dll" _
-        Alias "ReadZip" (ByVal nIndex As Integer, ByRef sBuffer As String) As Integer
+        Alias "ReadZip" (ByVal nIndex As Integer, <MarshalAs(UnmanagedType.LPStr)> ByRef sBuffer As String) As Integer
 
   ''' <summary>
   ''' CloseZip takes no name or handle, so the archive opened by OpenZip is state held inside the
@@ -99,7 +99,7 @@ Module modZIP40
         Alias "CloseZip" ()
 
   Declare Sub sevZip_UnZipCurFile Lib "sevZip40.dll" _
-        Alias "UnZipGetCurrentFile" (ByRef sFile As String)
+        Alias "UnZipGetCurrentFile" (<MarshalAs(UnmanagedType.LPStr)> ByRef sFile As String)
 
   '########## Utility-Code #################
   Declare Function sevZIP_CheckZipFile Lib "sevZip40.dll" _
@@ -197,8 +197,8 @@ Module modZIP40
                                ByVal hWnd As Integer) As Integer
 
   ''' <summary>
-  ''' This buffer is marshalled explicitly as an ANSI BSTR, not with the default used by the other
-  ''' ByRef strings, and the two layouts are not interchangeable.
+  ''' This buffer is marshalled explicitly as an ANSI BSTR, not as the LPStr of the other ByRef
+  ''' strings, and the two layouts are not interchangeable.
   ''' </summary>
   Declare Function sevZIP_ZipFileInfoEx Lib "sevZip40.dll" _
           Alias "ZipFileInfoEx" (ByVal sZipFile As String, _
