@@ -68,13 +68,18 @@ Public Class Dialogs
         Return Function(f)
                    Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
                    If TypeOf owner Is FileDialog Then
-                       CType(owner, FileDialog).FileName = path
+                       Field(Of ComboBox)(owner, "fileNameComboBox").Text = path
+                       Field(Of Button)(owner, "openSaveButton").PerformClick()
                    Else
                        CType(owner, FolderBrowserDialog).SelectedPath = path
+                       f.DialogResult = DialogResult.OK
                    End If
-                   f.DialogResult = DialogResult.OK
                    Return True
                End Function
+    End Function
+
+    Private Shared Function Field(Of T)(owner As Object, name As String) As T
+        Return CType(owner.GetType().BaseType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), T)
     End Function
 
     Public Shared Function CloseIt() As Func(Of Form, Boolean)
