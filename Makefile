@@ -21,4 +21,4 @@ run: build
 test: $(LIB)
 	dotnet build -c Release $(TESTS)/DemoNET.Tests.vbproj
 	cp $(LIB) $(TESTBIN)/
-	xvfb-run -a mono $(XUNIT) $(TESTBIN)/DemoNET.Tests.dll -noshadow -parallel none
+	timeout 1200 xvfb-run -a mono $(XUNIT) $(TESTBIN)/DemoNET.Tests.dll -noshadow -parallel none

@@ -25,12 +25,18 @@ Public Class Dialogs
 
     Private Sub m_Timer_Tick(sender As Object, e As EventArgs) Handles m_Timer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If m_Actions.Count > 0 AndAlso f.Visible AndAlso Not m_Seen.Contains(f) AndAlso m_Actions.Peek()(f) Then
+            If Not f.Visible OrElse m_Seen.Contains(f) Then Continue For
+            If m_Actions.Count = 0 Then
+                ' A window that no action awaits is kept as said and closed, so the test fails, not hangs.
+                f.Close()
+            ElseIf m_Actions.Peek()(f) Then
                 m_Actions.Dequeue()
-                m_Seen.Add(f)
-                Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                Said.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+            Else
+                Continue For
             End If
+            m_Seen.Add(f)
+            Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Said.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
         Next
     End Sub
 
