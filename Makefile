@@ -4,7 +4,7 @@ BIN = src/bin/Release/net48
 TESTS = tests/DemoNET.Tests
 TESTBIN = $(TESTS)/bin/Release/net48
 LIB = stubs/sevZip40/libsevZip40.so
-XUNIT = $(shell dotnet nuget locals global-packages -l | sed 's/^[^:]*: //')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+XUNIT = $(shell dotnet nuget locals global-packages -l | sed -n 's/^global-packages: //p')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 
 .PHONY: build run test
 
