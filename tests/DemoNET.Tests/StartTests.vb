@@ -27,6 +27,12 @@ Public Class StartTests
             main.btnZipInfo.PerformClick()
             Assert.Equal({"Neues Zip-Archiv erstellen", "ZIP-Archiv entpacken", "ZIP-Archiv öffnen und bearbeiten"}, d.Said)
         End Using
+        ' The gradient runs from white at the top to the footer colour at the bottom.
+        Using picture As New Drawing.Bitmap(main.Width, main.Height)
+            main.DrawToBitmap(picture, New Drawing.Rectangle(0, 0, main.Width, main.Height))
+            Assert.Equal(255, picture.GetPixel(5, 2).G)
+            Assert.InRange(picture.GetPixel(5, main.Height - 3).G, 230, 234)
+        End Using
         main.Close()
     End Sub
 
