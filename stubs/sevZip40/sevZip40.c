@@ -8,6 +8,8 @@
  * from the program with "\". Progress goes to the window handle hStatus, whose text is set to
  * the percent done through the Mono runtime that hosts this library; the same way it lets
  * window messages run (Application.DoEvents) and asks the overwrite question (MessageBox).
+ * Zipping and deleting report libzip's progress while it writes the archive, which is where
+ * the files are compressed; CancelZip stops that write and leaves the archive as it was.
  */
 #define _GNU_SOURCE
 #include <dirent.h>
@@ -194,25 +196,36 @@ static int add_file(zip_t *za, const char *path, const char *password, int overw
     return 1;
 }
 
-static int close_archive(zip_t *za, int result) {
-    if (result < 0) {
-        zip_discard(za);
-        return result;
+static void on_progress(zip_t *za, double done, void *hStatus) {
+    (void)za;
+    report((int)(intptr_t)hStatus, (int)(done * 100), 100);
+}
+
+static int on_cancel(zip_t *za, void *state) {
+    (void)za, (void)state;
+    return g_cancel;
+}
+
+/* Writes the archive, reporting libzip's progress to hStatus. Abbrechen stops the write and
+   leaves the archive as it was, so nothing was added or removed: the result is then 0. */
+static int close_archive(zip_t *za, int result, int hStatus) {
+    if (result >= 0 && hStatus) {
+        zip_register_progress_callback_with_state(za, 0.01, on_progress, NULL, (void *)(intptr_t)hStatus);
+        zip_register_cancel_callback_with_state(za, on_cancel, NULL, NULL);
     }
-    return zip_close(za) ? -1 : result;
+    if (result >= 0 && !zip_close(za)) return result;
+    zip_discard(za);
+    return result < 0 ? result : g_cancel ? 0 : -1;
 }
 
 EXPORT int ZipAddFileEx(const char *zip, const char *file, const char *password, int overwrite, int hStatus) {
     char path[PATH_MAX];
     zip_t *za = open_archive(zip, ZIP_CREATE);
-    int result;
 
     g_cancel = 0;
     if (!za) return -1;
     report(hStatus, 0, 1);
-    result = close_archive(za, add_file(za, unix_path(path, file), password, overwrite));
-    report(hStatus, 1, 1);
-    return result;
+    return close_archive(za, add_file(za, unix_path(path, file), password, overwrite), hStatus);
 }
 
 EXPORT int ZipFile(const char *zip, const char *file, const char *password, int overwrite, int hStatus) {
@@ -259,14 +272,13 @@ EXPORT int ZipFolderEx(const char *zip, const char *folder, const char *spec, in
     if (!is_folder(unix_path(source, folder)) || !(za = open_archive(zip, ZIP_CREATE))) return -1;
     collect(&list, source, spec, subfolders == 1);
     report(hStatus, 0, list.count);
-    for (int i = 0; i < list.count && result >= 0 && !g_cancel; i++) {
+    for (int i = 0; i < list.count && result >= 0; i++) {
         added = add_file(za, list.paths[i], password, overwrite);
         result = added < 0 ? -1 : result + added;
-        report(hStatus, i + 1, list.count);
     }
     for (int i = 0; i < list.count; i++) free(list.paths[i]);
     free(list.paths);
-    return close_archive(za, result);
+    return close_archive(za, result, hStatus);
 }
 
 EXPORT int ZipDeleteFile(const char *zip, const char *names, int hStatus) {
@@ -281,9 +293,7 @@ EXPORT int ZipDeleteFile(const char *zip, const char *names, int hStatus) {
     count = zip_get_num_entries(za, 0);
     for (zip_int64_t i = 0; i < count; i++)
         if (!strcasecmp(windows_name(name, zip_get_name(za, i, 0)), names) && !zip_delete(za, i)) deleted++;
-    deleted = close_archive(za, deleted);
-    report(hStatus, 1, 1);
-    return deleted;
+    return close_archive(za, deleted, hStatus);
 }
 
 /* ---------- comments and tests ---------- */
@@ -291,8 +301,8 @@ EXPORT int ZipDeleteFile(const char *zip, const char *names, int hStatus) {
 EXPORT int SetComment(const char *zip, const char *comment) {
     zip_t *za = open_archive(zip, 0);
     if (!za) return -1;
-    if (zip_set_archive_comment(za, comment, (zip_uint16_t)strlen(comment))) return close_archive(za, -1);
-    return close_archive(za, 0);
+    if (zip_set_archive_comment(za, comment, (zip_uint16_t)strlen(comment))) return close_archive(za, -1, 0);
+    return close_archive(za, 0, 0);
 }
 
 EXPORT int GetComment(const char *zip, char **comment) {

@@ -1,7 +1,7 @@
 Public Class AbortTests
     Inherits Fixture
 
-    ''' <summary>Clicks Abbrechen as soon as the first file is reported done.</summary>
+    ''' <summary>Clicks Abbrechen at the first report above 0.</summary>
     Private Shared Sub AbortAfterFirstFile(status As TextBox, abort As Button)
         AddHandler status.TextChanged, Sub()
                                            If status.Text <> "0" Then abort.PerformClick()
@@ -18,9 +18,9 @@ Public Class AbortTests
             f.txtSource.Text = Path.Combine(Dir, "src")
             f.txtZIPArchiv.Text = zip
             f.btnZIP.PerformClick()
-            Assert.Equal({"1 Datei(en) gezippt."}, d.Said)
+            Assert.Equal({"0 Datei(en) gezippt."}, d.Said)
         End Using
-        Assert.Single(Names(zip))
+        Assert.False(File.Exists(zip))
         Using f = Shown(New frmUnZip), d As New Dialogs(Dialogs.Press(DialogResult.OK))
             AbortAfterFirstFile(f.txtStatus, f.btnAbort)
             f.txtZIPArchiv.Text = MakeZip(Path.Combine(Dir, "all.zip"), "", EncryptMode.emStandard, Directory.GetFiles(Path.Combine(Dir, "src")))
