@@ -21,12 +21,19 @@ Public Class StartTests
     Public Sub MainWindowOpensEachTool()
         Dim main As New frmMain
         main.Show()
-        Using d As New Dialogs(Dialogs.CloseIt(), Dialogs.CloseIt(), Dialogs.CloseIt())
+        Dim tools As New List(Of Form)
+        Dim closeTool As Func(Of Form, Boolean) = Function(f)
+                                                      tools.Add(f)
+                                                      Return Dialogs.CloseIt()(f)
+                                                  End Function
+        Using d As New Dialogs(closeTool, closeTool, closeTool)
             main.btnZip.PerformClick()
             main.btnUnZip.PerformClick()
             main.btnZipInfo.PerformClick()
             Assert.Equal({"Neues Zip-Archiv erstellen", "ZIP-Archiv entpacken", "ZIP-Archiv öffnen und bearbeiten"}, d.Said)
         End Using
+        ' Each tool window is disposed once its dialog has closed, not later by the finalizer.
+        Assert.All(tools, Sub(f) Assert.True(f.IsDisposed))
         ' The gradient runs from white at the top to the footer colour at the bottom.
         Using picture As New Drawing.Bitmap(main.Width, main.Height)
             main.DrawToBitmap(picture, New Drawing.Rectangle(0, 0, main.Width, main.Height))
