@@ -11,14 +11,12 @@ Public Class frmZipInfo
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
         With e.Graphics
             .DrawLine(Pens.Black, 0, Panel1.Height - 1, Panel1.Width, Panel1.Height - 1)
-            .Dispose()
         End With
     End Sub
 
     Private Sub Panel2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
         With e.Graphics
             .DrawLine(Pens.Black, 0, 0, Panel2.Width, 0)
-            .Dispose()
         End With
     End Sub
 
@@ -74,6 +72,8 @@ Public Class frmZipInfo
             If i < 0 Then
                 MsgBox("Die Zip-Datei ist entweder beschädigt oder es handelt sich nicht um ein Zip-Archiv!", MsgBoxStyle.Exclamation)
                 lblFiles.Text = "keine Dateien"
+                ProgressBar1.Visible = False
+                sevZip_CloseZip()
                 Exit Sub
             End If
 
@@ -294,10 +294,8 @@ Public Class frmZipInfo
     End Sub
 
     Private Sub lvwFiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvwFiles.SelectedIndexChanged
-        If lvwFiles.SelectedItems.Count > 0 Then
-            btnDelete.Enabled = True
-            btnExtract.Enabled = True
-        End If
+        btnDelete.Enabled = (lvwFiles.SelectedItems.Count > 0)
+        btnExtract.Enabled = (lvwFiles.SelectedItems.Count > 0)
     End Sub
 
     Private Sub btnExtract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtract.Click
@@ -371,8 +369,13 @@ Public Class frmZipInfo
                                  iOverwriteMode, _
                                  txtStatus.Handle.ToInt32)
 
-        ' The result is shown as the number of extracted files.
-        MsgBox(CStr(iResult) & " Datei(en) entpackt.", MsgBoxStyle.Exclamation)
+        ' A negative result means failure, for example a wrong password; any other is the number
+        ' of extracted files.
+        If iResult < 0 Then
+            MsgBox("Fehler beim Entpacken des Zip-Files!", MsgBoxStyle.Critical)
+        Else
+            MsgBox(CStr(iResult) & " Datei(en) entpackt.", MsgBoxStyle.Exclamation)
+        End If
 
         ProgressBar1.Visible = False
         lblFiles.Visible = True

@@ -39,6 +39,13 @@ Public Class ZipInfoTests
             Assert.Matches("^" & File.GetLastWriteTime(Path.Combine(Dir, e.Name)).ToString("dd\.MM\.yyyy") & " \d\d:\d\d:\d\d$", cells(1))
         Next
         Assert.Equal({"", "192-Bit AES"}, Info.lvwFiles.Items.Cast(Of ListViewItem).Select(Function(r) r.ToolTipText))
+        ' The panels' own Paint handlers leave the Graphics usable for painting that follows them.
+        For Each panel In {Info.Panel1, Info.Panel2}
+            AddHandler panel.Paint, Sub(s, e) e.Graphics.DrawLine(Drawing.Pens.Black, 0, 0, 1, 1)
+            Using picture As New Drawing.Bitmap(panel.Width, panel.Height)
+                panel.DrawToBitmap(picture, New Drawing.Rectangle(0, 0, panel.Width, panel.Height))
+            End Using
+        Next
     End Sub
 
     <Fact>
@@ -63,6 +70,10 @@ Public Class ZipInfoTests
         Click(Info.btnDelete)
         Assert.Equal({"a.txt"}, Names(Zip))
         Assert.Equal({"a.txt"}, Info.lvwFiles.Items.Cast(Of ListViewItem).Select(Function(r) r.Text))
+        ' With the only file deleted nothing is selected, so Delete and Extract are disabled.
+        Click(Info.btnDelete)
+        Assert.Equal(0, Info.lvwFiles.Items.Count)
+        Assert.False(Info.btnDelete.Enabled Or Info.btnExtract.Enabled)
     End Sub
 
     <Fact>
