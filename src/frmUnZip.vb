@@ -124,6 +124,7 @@ Partial Public Class frmUnZip
                 ' Vom Benutzer für inkomplett/defekt erklärt, an dieser Stelle abbrechen.
                 blnError = True
             End If
+            CheckZipFile.Dispose()
             CheckZipFile = Nothing
             If blnError = True Then Exit Sub
         End If
@@ -139,7 +140,8 @@ Partial Public Class frmUnZip
         End If
         lngFlags = IIf(chkSubFolder.Checked = True, 1, 0)
         ' "*.*" selects every entry in the archive, and the last argument is the window that
-        ' receives progress text. The returned count is shown unchanged below.
+        ' receives progress text. A negative result means failure, for example a wrong password;
+        ' any other is the count shown below.
         lngAnswer = sevZIP_UnzipEx(strSource, _
                                    strTarget, _
                                    "*.*", _
@@ -147,7 +149,11 @@ Partial Public Class frmUnZip
                                    strPassword, _
                                    lngMode, _
                                    txtStatus.Handle.toInt32)
-        MsgBox(lngAnswer & " Datei(en) entpackt.", MsgBoxStyle.Information)
+        If lngAnswer < 0 Then
+            MsgBox("Fehler beim Entpacken des Zip-Files!", MsgBoxStyle.Critical)
+        Else
+            MsgBox(lngAnswer & " Datei(en) entpackt.", MsgBoxStyle.Information)
+        End If
     End Sub
 
     Private Sub imgLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgLogo.Click
@@ -165,7 +171,6 @@ Partial Public Class frmUnZip
             ' the top-docked header.
             Graphic.DrawLine(pens.black, 0, .Height - 1, .Width, .Height - 1)
         End With
-        Graphic.Dispose
     End Sub
 
     Private Sub Panel2_Paint(ByVal sender as system.object, ByVal e as system.windows.forms.paintEventArgs) Handles Panel2.Paint
@@ -173,7 +178,6 @@ Partial Public Class frmUnZip
         With Me.Panel2
             Graphic.DrawLine(pens.black, 0, 0, .Width, 0)
         End With
-        Graphic.Dispose
     End Sub
 
     Private Sub frmUnZip_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -238,7 +238,6 @@ Public Class frmZip
         With Panel1
             g.DrawLine(Pens.Black, 0, .Height - 1, .Width, .Height - 1)
         End With
-        g.Dispose()
     End Sub
 
     Private Sub Panel2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
@@ -246,7 +245,6 @@ Public Class frmZip
         With Panel2
             g.DrawLine(Pens.Black, 0, 0, .Width, 0)
         End With
-        g.Dispose()
     End Sub
 
     Private Sub imgLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgLogo.Click

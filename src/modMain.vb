@@ -56,6 +56,7 @@ Module modMain
               gMode)
       'draw gradient
       e.FillRectangle(Brush, rct)
+      Brush.Dispose()
 
     Catch ex As Exception
 
@@ -78,6 +79,7 @@ Module modMain
     If oForm.ShowDialog() = DialogResult.OK Then
       sPassword = oForm.Password
     End If
+    oForm.Dispose()
     oForm = Nothing
 
     Return sPassword
