@@ -115,9 +115,9 @@ Public Class frmZip
     End Sub
 
     Private Sub Zip_Files()
-        Dim intRet As Integer, intLevel As Integer
+        Dim intRet As Integer, intOverwrite As Integer
         Dim strPass As String, strSource As String, strTarget As String
-        Dim strFileName As String, cnt As Integer
+        Dim strFolder As String, cnt As Integer
         Dim blnCancel As Boolean
 
         modZIP40.sevZIP_SetLanguage(1)
@@ -144,16 +144,16 @@ Public Class frmZip
             ' OpenFileDialog returns full paths, so this keeps the folder of the first file, e.g.
             ' "C:\Data\a.txt" gives "C:\Data". That folder is the root dir for every file in the
             ' list.
-            strFileName = strSource.Substring(0, strSource.LastIndexOf(IO.Path.DirectorySeparatorChar))
-            modZIP40.sevZIP_SetRootDir(strFileName)
+            strFolder = strSource.Substring(0, strSource.LastIndexOf(IO.Path.DirectorySeparatorChar))
+            modZIP40.sevZIP_SetRootDir(strFolder)
         End If
         strPass = txtPassword.Text
 
         ' Create ZIP-File from First File in List
-        intLevel = 3
+        intOverwrite = 3
         ' The hidden txtStatus handle is passed along, and txtStatus_TextChanged reads its text as
         ' a progress percentage for the bar.
-        intRet = modZIP40.sevZIP_ZipAddFileEx(strTarget, lstFiles.Items.Item(0), strPass, intLevel, txtStatus.Handle.ToInt32())
+        intRet = modZIP40.sevZIP_ZipAddFileEx(strTarget, lstFiles.Items.Item(0), strPass, intOverwrite, txtStatus.Handle.ToInt32())
         ' A negative return means failure. The first file creates the archive, so when it fails
         ' none of the other files are added.
         If intRet < 0 Then
@@ -162,7 +162,7 @@ Public Class frmZip
             With lstFiles.Items
                 ' append next files, starting with the second (index=1)
                 For cnt = 1 To .Count() - 1
-                    intRet = modZIP40.sevZIP_ZipAddFileEx(strTarget, .Item(cnt), strPass, intLevel, txtStatus.Handle.ToInt32())
+                    intRet = modZIP40.sevZIP_ZipAddFileEx(strTarget, .Item(cnt), strPass, intOverwrite, txtStatus.Handle.ToInt32())
                     If intRet < 0 Then
                         Select Case MsgBox("Beim Zippen der Datei '" & .Item(cnt) & "' ist ein Fehler aufgetreten!", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Critical Or MsgBoxStyle.Question)
                             Case MsgBoxResult.Abort
@@ -188,7 +188,7 @@ Public Class frmZip
     End Sub
 
     Private Sub Zip_Folder()
-        Dim intRet As Integer, intLevel As Integer, intSubFolder As Integer
+        Dim intRet As Integer, intOverwrite As Integer, intSubFolder As Integer
         Dim strPass As String, strSource As String, strTarget As String
 
         modZIP40.sevZIP_SetLanguage(1)
@@ -211,11 +211,11 @@ Public Class frmZip
         End If
         strPass = txtPassword.Text
 
-        intLevel = 1
+        intOverwrite = 1
         ' IIf returns an Object, which is converted here to 1 or 0.
         intSubFolder = IIf(chkSubFolder.Checked, 1, 0)
 
-        intRet = modZIP40.sevZIP_ZipFolderEx(strTarget, strSource, "*.*", intSubFolder, strPass, intLevel, txtStatus.Handle.ToInt32())
+        intRet = modZIP40.sevZIP_ZipFolderEx(strTarget, strSource, "*.*", intSubFolder, strPass, intOverwrite, txtStatus.Handle.ToInt32())
         If intRet < 0 Then
             MsgBox("Beim Erstellen des Zip-Files ist ein Fehler aufgetreten!", MsgBoxStyle.Critical)
         Else

@@ -44,7 +44,7 @@ Public Class frmZipInfo
     Private Sub lvw_Fill()
 
         Dim iLoop As Integer
-        Dim i As Integer
+        Dim iCount As Integer
         Dim iResult As Integer
         Dim iProgress As Integer
         Dim sText() As String
@@ -68,8 +68,8 @@ Public Class frmZipInfo
             ' sevZip_OpenZip returns the entry count, and a negative value means the archive could
             ' not be opened. With zero entries the label reads "0 Datei(en)" and the loop does not
             ' run.
-            i = sevZip_OpenZip(Trim(txtZIPArchiv.Text))
-            If i < 0 Then
+            iCount = sevZip_OpenZip(Trim(txtZIPArchiv.Text))
+            If iCount < 0 Then
                 MsgBox("Die Zip-Datei ist entweder beschädigt oder es handelt sich nicht um ein Zip-Archiv!", MsgBoxStyle.Exclamation)
                 lblFiles.Text = "keine Dateien"
                 ProgressBar1.Visible = False
@@ -77,17 +77,17 @@ Public Class frmZipInfo
                 Exit Sub
             End If
 
-            lblFiles.Text = CStr(i) + " Datei(en)"
+            lblFiles.Text = CStr(iCount) + " Datei(en)"
 
             ProgressBar1.BringToFront()
 
             With lvwFiles
                 .BeginUpdate()
 
-                For iLoop = 0 To i - 1
+                For iLoop = 0 To iCount - 1
 
                     'ProgressBar
-                    iProgress = CInt(CDbl(iLoop + 1) / CDbl(i) * 100)
+                    iProgress = CInt(CDbl(iLoop + 1) / CDbl(iCount) * 100)
                     If iProgress > 100 Then iProgress = 100
                     ProgressBar1.Value = iProgress
 
@@ -187,17 +187,17 @@ Public Class frmZipInfo
         Dim iResult As Integer
         Dim sZipArchiv As String
         Dim sPassword As String
-        Dim iCompressionLevel As Integer
+        Dim iOverwriteMode As Integer
 
         sZipArchiv = txtZIPArchiv.Text
-        iCompressionLevel = 2       'normal
+        iOverwriteMode = 2
         ProgressBar1.Value = 0
         ProgressBar1.Visible = True
         lblFiles.Visible = False
 
         'Zip Datei hinzufügen
         sPassword = ""
-        iResult = sevZIP_ZipFile(sZipArchiv, sSourceFile, sPassword, iCompressionLevel, txtStatus.Handle.ToInt32)
+        iResult = sevZIP_ZipFile(sZipArchiv, sSourceFile, sPassword, iOverwriteMode, txtStatus.Handle.ToInt32)
 
         If iResult > 0 Then
 
