@@ -16,7 +16,7 @@ Public Class frmCheckZipFile
         If iResult < 0 Then
             lblResult.Text = "Das Zip-Archiv ist beschädigt bzw. unvollständig oder das Passwort ist falsch!"
         Else
-            lblResult.Text = CStr(iResult) & " Datei(en) unbeschädigt."
+            lblResult.Text = iResult & " Datei(en) unbeschädigt."
             btnOK.Enabled = True
         End If
 

@@ -181,8 +181,8 @@ Partial Public Class frmUnZip
     End Sub
 
     Private Sub frmUnZip_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.BackColor = Color.FromArgb(CInt(251), CInt(250), CInt(247))
-        Panel2.BackColor = Color.FromArgb(CInt(234), CInt(232), CInt(216))
+        Me.BackColor = Color.FromArgb(251, 250, 247)
+        Panel2.BackColor = Color.FromArgb(234, 232, 216)
         ProgressBar1.BringToFront
     End Sub
 End Class

@@ -87,7 +87,7 @@ Public Class frmZipInfo
                 For iLoop = 0 To iCount - 1
 
                     'ProgressBar
-                    iProgress = CInt(CDbl(iLoop + 1) / CDbl(iCount) * 100)
+                    iProgress = CInt((iLoop + 1) / iCount * 100)
                     If iProgress > 100 Then iProgress = 100
                     ProgressBar1.Value = iProgress
 
@@ -131,7 +131,7 @@ Public Class frmZipInfo
                             ' that Delete and Extract read.
                             .SubItems.Add(sText(1) & " " & sText(2))
                             .SubItems.Add(sText(3))
-                            .SubItems.Add(CStr(iRatio) & "%")
+                            .SubItems.Add(iRatio & "%")
                             .SubItems.Add(sText(4))
                             .SubItems.Add(sText(6))
                             .SubItems.Add(sText(7))
@@ -374,7 +374,7 @@ Public Class frmZipInfo
         If iResult < 0 Then
             MsgBox("Fehler beim Entpacken des Zip-Files!", MsgBoxStyle.Critical)
         Else
-            MsgBox(CStr(iResult) & " Datei(en) entpackt.", MsgBoxStyle.Exclamation)
+            MsgBox(iResult & " Datei(en) entpackt.", MsgBoxStyle.Exclamation)
         End If
 
         ProgressBar1.Visible = False
