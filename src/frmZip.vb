@@ -226,11 +226,9 @@ Public Class frmZip
     End Sub
 
     Private Sub txtStatus_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStatus.TextChanged
-        Dim intProzent As Integer
         ' Val returns 0 for text that does not start with a number. ProgressBar.Value throws if
         ' the number falls outside Minimum..Maximum, which is 0..100 by default.
-        intProzent = Val(txtStatus.Text)
-        ProgressBar1.Value = intProzent
+        ProgressBar1.Value = Val(txtStatus.Text)
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint

@@ -221,8 +221,7 @@ Public Class frmZipInfo
 
     Private Sub txtStatus_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStatus.TextChanged
         ' Val reads the leading number, e.g. "45" gives 45, and text without a number gives 0.
-        Dim iPercent As Integer = Val(txtStatus.Text)
-        ProgressBar1.Value = iPercent
+        ProgressBar1.Value = Val(txtStatus.Text)
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
